@@ -12,13 +12,7 @@ Module C_ShortINI
     Private MyLocINI As String
     Public INI_File As String
 
-    Declare Function GetINI Lib "kernel32" Alias "GetPrivateProfileStringA" _
-         (ByVal lpApplicationName As String, ByVal lpKeyName As String, _
-         ByVal lpDefault As String, ByVal lpReturnedString As String, _
-         ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Declare Function PutINI Lib "kernel32" Alias "WritePrivateProfileStringA" _
-        (ByVal lpApplicationName As String, ByVal lpKeyName As String, _
-        ByVal lpString As String, ByVal lpFileName As String) As Integer
+    ' GetINI and PutINI, which stood here as kernel32 Declares, are in stubs/PrivateProfile.vb.
 
 
     Public MyINIfolder As String = ""
