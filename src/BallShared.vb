@@ -24,7 +24,7 @@ Module BallShared
     End Sub
 
     Public Sub Sound(ByVal Wav As String)
-        If UserSound = False Then Exit Sub
+        If SoundFlag = False Then Exit Sub
         ' Every clip but "move" blocks the caller until it ends. Unknown names play nothing.
         Select Case Wav
             Case "fixbang"

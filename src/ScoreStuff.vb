@@ -78,7 +78,7 @@ Module ScoreStuff
         End If
         Trophy_GetList()
         Frm_Game.Lab_Trophy.Text = ""
-        For N As Short = 0 To NoOfTrophies
+        For N As Short = 0 To NoOfGames
             Trophy_Split(N)
             If Userscore >= SplitScore Then
                 If N > 19 Then

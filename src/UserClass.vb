@@ -145,7 +145,7 @@ Public Class UserClass 'Create, zap, select users
 
     Public Sub UserInfoZap()
         C_INIputSK(UserName, "¬", "¬")
-        UserClassRemove()
+        BallShared.UserClassRemove()
     End Sub
 
     Public Sub SoundOnOff_Flip(ByVal OnOff As Boolean)
