@@ -1,0 +1,25 @@
+Public Class TrophyTests
+
+    <Fact>
+    Public Sub RankingAndTrophyRoom_FollowTheFinishedGamesInOrderOfScore()
+        Dim Game As Frm_Game = Started()
+        For Each Finished As String() In {({"Ben", "300"}), ({"Ann", "500"})}
+            User.UserAdd(Finished(0))
+            Userscore = CLng(Finished(1))
+            Level = 3
+            GameScorePut()
+        Next
+        User.UserAdd("Cat")
+        Userscore = 400
+        ShowRanking()
+        Assert.Equal("You are ranked number 2", Game.Lab_Trophy.Text)
+
+        Dim Room As Frm_TrophyRoom = Global.BallShooter.My.MyProject.Forms.Frm_TrophyRoom
+        Room.Show()
+        Dim Rows As String() = Room.Lst_Scores.Items.Cast(Of String)().ToArray()
+        Assert.Equal(4, Rows.Length)
+        Assert.StartsWith(" 1    500  Ann           3", Rows(2))
+        Assert.StartsWith(" 2    300  Ben           3", Rows(3))
+        Room.Close()
+    End Sub
+End Class
