@@ -17,7 +17,7 @@ Public Class UserTests
         Users.But_Add.PerformClick()
         Answer("ann")
         Users.But_Add.PerformClick()
-        Answer()
+        Answer("")
         Users.But_Add.PerformClick()
         Assert.Equal({"Ann", "Bob"}, Users.Lst_Users.Items.Cast(Of String)())
         Assert.Equal("Bob", UserName)
@@ -30,6 +30,8 @@ Public Class UserTests
         Assert.False(User.PassOK("Bob"))
         Answer("pass3")
         Assert.True(User.PassOK("Bob"))
+        Answer()
+        Assert.False(User.PassOK("Bob"))
 
         BallINI.Game_Save_Numbers(False)
         Answer("pass3", "Yes")
