@@ -87,6 +87,7 @@ Public Class Frm_Game
         Userscore = 0
         Level = 0
         Bonus = 0
+        GameFinished = False
 
         Trophy_GetList()
         GameStarted = True
@@ -423,6 +424,7 @@ Public Class Frm_Game
     Private Sub EndLevel()
         GoNext = 0
         Game_CreateNewBoard()
+        Timer_Repaint.Enabled = True
         ShowRanking()
     End Sub
 
@@ -439,7 +441,7 @@ Public Class Frm_Game
 
 
     Private Sub TimerRepaint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Repaint.Tick
-        ' This is a one-shot timer that repaints once after the menu closes.
+        ' This is a one-shot timer that repaints once after the menu closes or a new level starts.
         Timer_Repaint.Enabled = False
         PaintIt()
         Lab_UpScore.Text = ""

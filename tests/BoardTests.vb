@@ -41,8 +41,8 @@ Public Class BoardTests
     End Sub
 
     ''' <summary>
-    ''' A board with its four corners filled and no lane to shoot along ends the game; an empty one
-    ''' goes up a level.
+    ''' A board with its four corners filled and no lane to shoot along ends the game, and a new game
+    ''' after it is saved unfinished; an empty board goes up a level.
     ''' </summary>
     <Fact>
     Public Sub EndOfBoard_GameOverWhenCornersAreFilled_LevelUpWhenCleared()
@@ -53,6 +53,12 @@ Public Class BoardTests
         Assert.Equal("Game over", Game.Lab_Info.Text)
         Assert.StartsWith("00000100,Tester,1,", C_INIgetSK("Tester", "1", ""))
         Assert.Equal("none", C_INIgetSK("Tester.Game", "Score", "none"))
+
+        Answer("OK", "pass1")
+        Raise(Game.PicBut_Menu_NewGame, "OnClick", EventArgs.Empty)
+        Raise(Game.PicBut_ShowMenu, "OnClick", EventArgs.Empty)
+        Assert.Equal("False", C_INIgetSK("Tester.Game", "Done", "none"))
+        Assert.Equal(16, Enumerable.Range(0, 16).Count(Function(R) Game_Store_Get(Format(R, "00"), "") <> ""))
 
         StoreBoard(100, "5,2,30")
         Game.Game_Load()
