@@ -157,6 +157,8 @@ Module Common
                         Exit For
                     End If
                 Next
+                ' No space: the first MaxWidth characters make a line of their own.
+                If I = 0 Then ListBox.Items.Add(Mid(Rec, 1, MaxWidth)) : Rec = Mid(Rec, MaxWidth + 1)
 AddThis:
             Loop 'until there is no rec > MaxWidth wide
             If Len(Rec) > 0 Then ListBox.Items.Add(Rec)

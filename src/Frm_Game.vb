@@ -2,7 +2,9 @@ Public Class Frm_Game
     Inherits System.Windows.Forms.Form
 
     Public Sub DrawOne(ByVal Row, ByVal Column)
-        matrix.DrawBlock(Pan_GameBoard.CreateGraphics, Row, Column)
+        Using G As Graphics = Pan_GameBoard.CreateGraphics
+            matrix.DrawBlock(G, Row, Column)
+        End Using
     End Sub
 
     Private SStep As Boolean
@@ -222,13 +224,17 @@ Public Class Frm_Game
 
     Public Sub PaintUpdate()
         If GameStarted Then
-            matrix.DrawUpdate(Pan_GameBoard.CreateGraphics, Pan_GameBoard.BackColor)
+            Using G As Graphics = Pan_GameBoard.CreateGraphics
+                matrix.DrawUpdate(G, Pan_GameBoard.BackColor)
+            End Using
         End If
     End Sub
 
     Public Sub PaintIt()
         If GameStarted Then
-            matrix.Draw(Pan_GameBoard.CreateGraphics, Pan_GameBoard.BackColor)
+            Using G As Graphics = Pan_GameBoard.CreateGraphics
+                matrix.Draw(G, Pan_GameBoard.BackColor)
+            End Using
         End If
     End Sub
 

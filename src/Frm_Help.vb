@@ -48,6 +48,8 @@ Public Class Frm_Help
                         Exit For
                     End If
                 Next Ctx
+                ' No space: the first MaxWidth characters make a line of their own.
+                If Ctx = 0 Then ListBox.Items.Add(Mid(Record, 1, MaxWidth)) : Record = Mid(Record, MaxWidth + 1)
             End While
             If Len(Record) > 0 Then ListBox.Items.Add(Record)
             Record = GetRec(RecArray, RecNo)

@@ -124,7 +124,7 @@ Public Class Grid
         Loop While GroupSize >= 3
         matrix(RowN, ColN).Color = FocalColor
         RePaints(RowN, ColN) = 2
-        MatrixArrows(Row, Column) = 6
+        MatrixArrows(RowN, ColN) = 6
     End Sub
 
 
@@ -176,24 +176,24 @@ Public Class Grid
                 MeMove = Launch1(Row, Column, Row, Column + 1)
                 Launch2(Row, Column - 1, Row, Column)
                 Launch2(Row, Column - 2, Row, Column - 1)
-                CreateBlock(Row, Column - 2)
+                If MeMove Then CreateBlock(Row, Column - 2)
             Case 2
                 MeMove = Launch1(Row, Column, Row, Column - 1)
                 Launch2(Row, Column + 1, Row, Column)
                 Launch2(Row, Column + 2, Row, Column + 1)
-                CreateBlock(Row, Column + 2)
+                If MeMove Then CreateBlock(Row, Column + 2)
 
             Case 5
                 MeMove = Launch1(Row, Column, Row - 1, Column)
                 Launch2(Row + 1, Column, Row, Column)
                 Launch2(Row + 2, Column, Row + 1, Column)
-                CreateBlock(Row + 2, Column)
+                If MeMove Then CreateBlock(Row + 2, Column)
 
             Case 4
                 MeMove = Launch1(Row, Column, Row + 1, Column)
                 Launch2(Row - 1, Column, Row, Column)
                 Launch2(Row - 2, Column, Row - 1, Column)
-                CreateBlock(Row - 2, Column)
+                If MeMove Then CreateBlock(Row - 2, Column)
             Case Else
                 meMOve = False
         End Select

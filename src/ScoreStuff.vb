@@ -1,7 +1,7 @@
 Module ScoreStuff
 
     Public Function ScoreUpdateAfterMoves() As Boolean
-        Dim IncrementTest As Short
+        Dim IncrementTest As Integer
         For N As Short = 1 To NoOfFixedHits
             IncrementTest = IncrementTest * 2 + 10
         Next

@@ -15,6 +15,7 @@ Module TrophyStuff
         If TrophyListGot Then Exit Sub
         User.UserListGet()
         NoOfGames = 0
+        ReDim TrophyList(NoOfGames)
         TrophyList(NoOfGames) = "00000000,Nobody,000,18 Mar 10"
         For N As Short = 0 To NumberOfUsers - 1 'Run through them
             ThisUserName = NameList(N)
@@ -22,6 +23,7 @@ Module TrophyStuff
             If NoOfGamesPlayed > 0 Then
                 For GameNo As Short = 1 To NoOfGamesPlayed
                     NoOfGames += 1
+                    ReDim Preserve TrophyList(NoOfGames)
                     TrophyList(NoOfGames) = C_INIgetSK(ThisUserName, GameNo, "¬")
                 Next
             End If

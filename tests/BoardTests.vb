@@ -67,4 +67,16 @@ Public Class BoardTests
         Assert.Equal(150, Userscore)
         Assert.Equal("150", Game.Lab_ScoreNUser.Text)
     End Sub
+
+    ''' <summary>
+    ''' Twelve red bullseyes cleared in one move score 10 * (2 ^ 12 - 1).
+    ''' </summary>
+    <Fact>
+    Public Sub TwelveBullseyesClearedAtOnce_Score40950()
+        Dim Game As Frm_Game = Started()
+        StoreBoard(100, Enumerable.Range(3, 10).Select(Function(C) "5," & C & ",60").Concat({"6,3,60", "6,4,60", "9,9,61"}).ToArray())
+        Game.Game_Load()
+        RunWhile(Function() Game.Timer_Moves.Enabled)
+        Assert.Equal(41050, Userscore)
+    End Sub
 End Class

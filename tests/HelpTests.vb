@@ -15,6 +15,20 @@ Public Class HelpTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' A word longer than the width, such as "coloured" in six columns, is cut at the width.
+    ''' </summary>
+    <Fact>
+    Public Sub WordLongerThanTheWidth_IsCutThere()
+        InfoID = "[About]"
+        Dim Help As New Frm_Help, Box As New ListBox
+        For Each Show As Action In {Sub() Help.ShowInfo(Box, 6), Sub() C_ShowInfo(Box, 6)}
+            Assert.True(Threading.Tasks.Task.Run(Show).Wait(5000))
+        Next
+        Assert.All(Box.Items.Cast(Of String)(), Sub(Line) Assert.True(Len(Line) <= 6))
+        Assert.Equal(2, Box.Items.Cast(Of String)().Count(Function(Line) Line = "colour"))
+    End Sub
+
     <Fact>
     Public Sub SoundSwitchedOff_IsKeptForTheUser()
         Dim Game As Frm_Game = Started()
