@@ -4,13 +4,13 @@ Module BallShared
     ''' </summary>
     Public Sub GetBlockInfo(ByVal point As Point)
         Dim BlockPoint As Point = PointTranslator.TranslateToTL(point)
-        Column = CShort(BlockPoint.X \ 25)
-        Row = CShort(BlockPoint.Y \ 25)
+        Column = CShort(BlockPoint.X \ BlockSize)
+        Row = CShort(BlockPoint.Y \ BlockSize)
     End Sub
     Public Sub GetBlockLocation(ByVal point As Point, ByRef BlockRow As Short, ByRef BlockCol As Short)
         Dim BlockPoint As Point = PointTranslator.TranslateToTL(point)
-        BlockCol = CShort(BlockPoint.X \ 25)
-        BlockRow = CShort(BlockPoint.Y \ 25)
+        BlockCol = CShort(BlockPoint.X \ BlockSize)
+        BlockRow = CShort(BlockPoint.Y \ BlockSize)
     End Sub
 
     Public Sub UndoOnOff()

@@ -25,11 +25,11 @@ Public Class Block
         End Using
         Dim X As Integer = location.X + BlockSize \ 2, Y As Integer = location.Y + BlockSize \ 2
         Select Case MatrixArrows(Row, Column)
-            Case 2 : DrawArrow(graphics, X, Y, -1, 0)
-            Case 3 : DrawArrow(graphics, X, Y, 1, 0)
-            Case 4 : DrawArrow(graphics, X, Y, 0, 1)
-            Case 5 : DrawArrow(graphics, X, Y, 0, -1)
-            Case 6
+            Case ArrowL : DrawArrow(graphics, X, Y, -1, 0)
+            Case ArrowR : DrawArrow(graphics, X, Y, 1, 0)
+            Case ArrowD : DrawArrow(graphics, X, Y, 0, 1)
+            Case ArrowU : DrawArrow(graphics, X, Y, 0, -1)
+            Case ArrowF
                 Using RingPen As New Pen(System.Drawing.Color.White, 2)
                     graphics.DrawEllipse(RingPen, X - 7, Y - 7, 14, 14)
                 End Using

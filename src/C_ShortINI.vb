@@ -51,12 +51,12 @@ Module C_ShortINI
         ' The default 0 treats a missing version as incompatible, so a new file is deleted, test
         ' entry included, then marked version 1.
         Dim D1 As String = C_INIgetSK(section, key, default1)
-        If D1 <> 1 Then
+        If D1 <> INIVersion Then
             Call C_File_Delete(INI_File)  '.ini is not compatible
             'write new ini vsn
             section = "Main"
             key = "INI vsn"
-            Call C_INIputSK(section, key, 1)
+            Call C_INIputSK(section, key, INIVersion)
         End If
 
     End Sub

@@ -33,7 +33,7 @@ Module Common
 
     Public Sub D_InfoDisplay(ByVal UserName As String, Optional ByVal Info As String = "")
         If UserName <> DebugUser Then Exit Sub
-        MsgBox("MyINIfolder=" & INI_File & " vsn " & 1 & vbCr & _
+        MsgBox("MyINIfolder=" & INI_File & " vsn " & INIVersion & vbCr & _
         "DebugINI=" & DebugINI & vbCr & Info, MsgBoxStyle.Information, (MsgBoxTitle & " " & UserName))
     End Sub
 

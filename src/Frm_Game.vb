@@ -29,7 +29,7 @@ Public Class Frm_Game
 
         GameStarted = False
 
-        Me.Text = MsgBoxTitle & "  Vsn 4.4" ' must be same as mypro version
+        Me.Text = MsgBoxTitle & Version ' must be same as mypro version
         Lab_Trophy.Text = ""
         ' The panel's home position is recorded before MenuVisible moves it, because
         ' MenuVisible(False) puts it back there.
@@ -142,7 +142,7 @@ Public Class Frm_Game
             Column = C_Random(6, 9)
             ' find a blank box in bottom middle
             If matrix(Row, Column) Is Nothing Then
-                MatrixArrows(Row, Column) = 6
+                MatrixArrows(Row, Column) = ArrowF
                 matrix.CreateFixBlockFixColor(Row, Column, N - 1)
                 N = N - 1
             End If
@@ -158,7 +158,7 @@ Public Class Frm_Game
             If matrix(Row, Column) Is Nothing Then
                 matrix.CreateFixBlockRndColor(Row, Column)
                 'different color fixed block
-                MatrixArrows(Row, Column) = 6
+                MatrixArrows(Row, Column) = ArrowF
                 N = N - 1
             End If
         Loop
@@ -174,7 +174,7 @@ Public Class Frm_Game
             If matrix(Row, Column) Is Nothing Then
                 matrix.CreateFixBlockRndColor(Row, Column)
                 'different color fixed block
-                MatrixArrows(Row, Column) = 6
+                MatrixArrows(Row, Column) = ArrowF
                 N = N - 1
             End If
         Loop
@@ -264,7 +264,7 @@ Public Class Frm_Game
         If Timer_Moves.Enabled Then Exit Sub
         P = New Point(e.X, e.Y)
         GetBlockInfo(P)
-        If MatrixArrows(Row, Column) = 0 Then Exit Sub
+        If MatrixArrows(Row, Column) = ArrowNone Then Exit Sub
         If Not matrix.LaunchBlock(Row, Column) Then Exit Sub
         ' Undo is stored and enabled once LaunchBlock succeeds, even when LaunchOK then refuses
         ' the launch.
@@ -294,7 +294,7 @@ Public Class Frm_Game
             Dim S As String = ""
             For N2 = 0 To 15
                 If matrix(N1, N2) Is Nothing Then
-                    S += N1S(9) + "0:"
+                    S += N1S(ArrowEmpty) + "0:"
                 Else
                     S += N1S(MatrixArrows(N1, N2)) + matrix.XlateColor2Code(N1, N2) + ":" ' plus one digit for color code
                 End If
@@ -322,7 +322,7 @@ Public Class Frm_Game
             Temp = Split(Game_Store_Get(N2S(N1), ""), ":")
             For N2 = 0 To 15
                 V = Val(Mid(Temp(N2), 1, 1))
-                If V <> 9 Then
+                If V <> ArrowEmpty Then
                     C = matrix.XlateCode2Color(Mid(Temp(N2), 2, 1))
                     matrix.CreateSetBlock(N1, N2, V, C)
                 End If
@@ -353,7 +353,7 @@ Public Class Frm_Game
             S = ""
             For N2 = 0 To 15
                 If matrix(N1, N2) Is Nothing Then
-                    S += N1S(9) + "0:"
+                    S += N1S(ArrowEmpty) + "0:"
                 Else
                     S += N1S(MatrixArrows(N1, N2)) + matrix.XlateColor2Code(N1, N2) + ":" ' plus color code
                 End If
@@ -520,14 +520,14 @@ Public Class Frm_Game
 
     Private Sub But_Menu_Rules_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicBut_Menu_HowToPlay.Click
 
-        InfoID = "[Rules]"
+        InfoID = HelpRules
         Frm_Help.Caller(Me)
         Launch_SubForm(Me, Frm_Help)
     End Sub
 
     Private Sub But_Menu_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicBut_Menu_About.Click
 
-        InfoID = "[About]"
+        InfoID = HelpAbout
         Frm_Help.Caller(Me)
         Launch_SubForm(Me, Frm_Help)
     End Sub

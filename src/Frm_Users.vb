@@ -51,7 +51,7 @@ Public Class Frm_Users
         Dim u As Short
         Dim p As String = UserName
 
-        GetInput.Initialise(Me, "Enter new name", 12, 2, True, "")
+        GetInput.Initialise(Me, "Enter new name", 12, Q_Alpha, True, "")
         Launch_SubForm(Me, GetInput)
         ' An empty answer means nothing was entered, so the current selection is kept.
         If Q_Answer = "" Then Exit Sub
@@ -61,7 +61,7 @@ Public Class Frm_Users
         UserName = UCase(Mid(Q_Answer, 1, 1)) & LCase(Mid(Q_Answer, 2))
 
         Select Case UserName
-            Case "Nobody", "Admin", "Administrator"
+            Case Nobody, AdminUser, "Administrator"
                 MsgBox("This is a reserved name", MsgBoxStyle.Information, "NewUser")
                 ' Every refusal restores the selection saved in p.
                 UserName = p

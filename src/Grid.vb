@@ -100,7 +100,7 @@ Public Class Grid
         For hEarthRow = RowStart To RowStart + Rows - 1
             For hEarthColumn = ColStart To ColStart + Cols - 1
                 CreateBlock(hEarthRow, hEarthColumn)
-                MatrixArrows(hEarthRow, hEarthColumn) = 0
+                MatrixArrows(hEarthRow, hEarthColumn) = ArrowNone
             Next hEarthColumn
         Next hEarthRow
     End Sub
@@ -123,15 +123,15 @@ Public Class Grid
             ClearMarkedForDeletion()
         Loop While GroupSize >= 3
         matrix(RowN, ColN).Color = FocalColor
-        RePaints(RowN, ColN) = 2
-        MatrixArrows(RowN, ColN) = 6
+        RePaints(RowN, ColN) = RepaintNew
+        MatrixArrows(RowN, ColN) = ArrowF
     End Sub
 
 
     Public Sub CreateBlock(ByVal RowN, ByVal ColN)
         Dim TempArray As Color() = New Color() {RandomColor()}
         matrix(RowN, ColN) = New Block(TempArray)
-        RePaints(RowN, ColN) = 2
+        RePaints(RowN, ColN) = RepaintNew
     End Sub
     Private Function RandomColor() As Color
         Return Colors(C_Random(0, 4))
@@ -159,7 +159,7 @@ Public Class Grid
         For R = 0 To 15
             For C = 0 To 15
                 matrix(R, C) = Nothing
-                MatrixArrows(R, C) = 0
+                MatrixArrows(R, C) = ArrowNone
             Next C
         Next R
     End Sub
@@ -170,26 +170,26 @@ Public Class Grid
     ''' </summary>
     Public Function LaunchOK() As Boolean
         Select Case MatrixArrows(Row, Column)
-            Case 3
+            Case ArrowR
                 ' Launch1 must run first, because Launch2 reads MeMove and does nothing when the
                 ' inward cell was occupied.
                 MeMove = Launch1(Row, Column, Row, Column + 1)
                 Launch2(Row, Column - 1, Row, Column)
                 Launch2(Row, Column - 2, Row, Column - 1)
                 If MeMove Then CreateBlock(Row, Column - 2)
-            Case 2
+            Case ArrowL
                 MeMove = Launch1(Row, Column, Row, Column - 1)
                 Launch2(Row, Column + 1, Row, Column)
                 Launch2(Row, Column + 2, Row, Column + 1)
                 If MeMove Then CreateBlock(Row, Column + 2)
 
-            Case 5
+            Case ArrowU
                 MeMove = Launch1(Row, Column, Row - 1, Column)
                 Launch2(Row + 1, Column, Row, Column)
                 Launch2(Row + 2, Column, Row + 1, Column)
                 If MeMove Then CreateBlock(Row + 2, Column)
 
-            Case 4
+            Case ArrowD
                 MeMove = Launch1(Row, Column, Row + 1, Column)
                 Launch2(Row - 1, Column, Row, Column)
                 Launch2(Row - 2, Column, Row - 1, Column)
@@ -208,7 +208,7 @@ Public Class Grid
         If matrix(NewRow, NewColumn) IsNot Nothing Then Return False
         matrix(NewRow, NewColumn) = matrix(Row, Column)
         MatrixArrows(NewRow, NewColumn) = MatrixArrows(Row, Column)
-        RePaints(NewRow, NewColumn) = 2
+        RePaints(NewRow, NewColumn) = RepaintNew
         Return True
 
     End Function
@@ -219,7 +219,7 @@ Public Class Grid
     Private Sub Launch2(ByVal Row As Short, ByVal Column As Short, ByVal NewRow As Short, ByVal NewColumn As Short)
         If Not MeMove Then Exit Sub
         matrix(NewRow, NewColumn) = matrix(Row, Column)
-        RePaints(NewRow, NewColumn) = 2
+        RePaints(NewRow, NewColumn) = RepaintNew
     End Sub
 
     ''' <summary>
@@ -242,8 +242,8 @@ Public Class Grid
     End Sub
 
     Private Sub StopLaunches1(ByVal R As Short, ByVal C As Short)
-        MatrixArrows(R, C) = 0
-        RePaints(R, C) = 2
+        MatrixArrows(R, C) = ArrowNone
+        RePaints(R, C) = RepaintNew
     End Sub
 
     ''' <summary>
@@ -256,10 +256,10 @@ Public Class Grid
         For r = 3 To 12
             For c = 3 To 12
                 If matrix(r, c) IsNot Nothing Then
-                    If matrix(r, 3) Is Nothing Then MatrixArrows(r, 2) = 3 : RePaints(r, 2) = 2 : GotSome = True
-                    If matrix(r, 12) Is Nothing Then MatrixArrows(r, 13) = 2 : RePaints(r, 13) = 2 : GotSome = True
-                    If matrix(3, c) Is Nothing Then MatrixArrows(2, c) = 4 : RePaints(2, c) = 2 : GotSome = True
-                    If matrix(12, c) Is Nothing Then MatrixArrows(13, c) = 5 : RePaints(13, c) = 2 : GotSome = True
+                    If matrix(r, 3) Is Nothing Then MatrixArrows(r, 2) = ArrowR : RePaints(r, 2) = RepaintNew : GotSome = True
+                    If matrix(r, 12) Is Nothing Then MatrixArrows(r, 13) = ArrowL : RePaints(r, 13) = RepaintNew : GotSome = True
+                    If matrix(3, c) Is Nothing Then MatrixArrows(2, c) = ArrowD : RePaints(2, c) = RepaintNew : GotSome = True
+                    If matrix(12, c) Is Nothing Then MatrixArrows(13, c) = ArrowU : RePaints(13, c) = RepaintNew : GotSome = True
                 End If
             Next c
         Next r
@@ -323,8 +323,8 @@ Public Class Grid
                 If matrix(Row, Column) IsNot Nothing Then
                     If matrix(Row, Column).MarkedForDeletion Then
                         matrix(Row, Column).MarkedForDeletion = False
-                        RePaints(Row, Column) = 1
-                        If MatrixArrows(Row, Column) = 6 Then
+                        RePaints(Row, Column) = RepaintZap
+                        If MatrixArrows(Row, Column) = ArrowF Then
                             NoOfFixedHits += 1
                         Else
                             NoOfNonFixHits += 1
@@ -370,19 +370,19 @@ Public Class Grid
             For hEarthColumn = 3 To 12
                 TempR = MatrixArrows(hEarthRow, hEarthColumn)
                 Select Case TempR
-                    Case 3     'RIGHT
+                    Case ArrowR     'RIGHT
                         NewRow = hEarthRow
                         NewColumn = hEarthColumn + 1
                         Hit = True
-                    Case 2     'LEFT
+                    Case ArrowL     'LEFT
                         NewRow = hEarthRow
                         NewColumn = hEarthColumn - 1
                         Hit = True
-                    Case 5     'UP
+                    Case ArrowU     'UP
                         NewRow = hEarthRow - 1
                         NewColumn = hEarthColumn
                         Hit = True
-                    Case 4     'DOWN
+                    Case ArrowD     'DOWN
                         NewRow = hEarthRow + 1
                         NewColumn = hEarthColumn
                         Hit = True
@@ -396,9 +396,9 @@ Public Class Grid
                     TempMatrix(NewRow, NewColumn) = matrix(hEarthRow, hEarthColumn)
                     ' The old cell is only emptied when DrawUpdate handles code 1. DrawUpdate must
                     ' run before the next call, or the block sits in both cells.
-                    RePaints(hEarthRow, hEarthColumn) = 1
+                    RePaints(hEarthRow, hEarthColumn) = RepaintZap
                     TempRePaints(NewRow, NewColumn) = TempR
-                    RePaints(NewRow, NewColumn) = 2
+                    RePaints(NewRow, NewColumn) = RepaintNew
                     SomeMoreGoingOn = True
                     Common.Debug("MovesPending", "Old" & Str(hEarthRow) & Str(hEarthColumn) & " new" & Str(NewRow) & Str(NewColumn))
                 End If
@@ -438,7 +438,7 @@ Public Class Grid
 
     Public Sub DrawBlock(ByVal graphics As Graphics, ByVal Row As Short, ByVal Col As Short)
         ' Cells are 25 pixels square, so row 3, column 12 draws at (300, 75).
-        Dim location As Point = New Point(Col * 25, Row * 25)
+        Dim location As Point = New Point(Col * BlockSize, Row * BlockSize)
         matrix(Row, Col).Draw(graphics, location)
     End Sub
 
@@ -454,23 +454,23 @@ Public Class Grid
                 PublicVariables.Row = Row
                 PublicVariables.Column = CShort(Column)
                 If RePaints(PublicVariables.Row, PublicVariables.Column) Then
-                    If RePaints(PublicVariables.Row, PublicVariables.Column) = 1 Then
+                    If RePaints(PublicVariables.Row, PublicVariables.Column) = RepaintZap Then
                         hEarth = matrix(PublicVariables.Row, PublicVariables.Column)
                         If hEarth IsNot Nothing Then
-                            Dim location As New Point(PublicVariables.Column * 25, PublicVariables.Row * 25)
+                            Dim location As New Point(PublicVariables.Column * BlockSize, PublicVariables.Row * BlockSize)
                             Common.Debug("DrawUpdate zap", Str(PublicVariables.Row) & Str(PublicVariables.Column))
-                            MatrixArrows(PublicVariables.Row, PublicVariables.Column) = 0
+                            MatrixArrows(PublicVariables.Row, PublicVariables.Column) = ArrowNone
                             matrix(PublicVariables.Row, PublicVariables.Column).DrawZap(graphics, location)
                             matrix(PublicVariables.Row, PublicVariables.Column) = Nothing
                         End If
                     Else
                         hEarth = matrix(PublicVariables.Row, PublicVariables.Column)
                         If hEarth IsNot Nothing Then
-                            Dim location As New Point(PublicVariables.Column * 25, PublicVariables.Row * 25)
+                            Dim location As New Point(PublicVariables.Column * BlockSize, PublicVariables.Row * BlockSize)
                             matrix(PublicVariables.Row, PublicVariables.Column).Draw(graphics, location)
                         End If
                     End If
-                    RePaints(PublicVariables.Row, PublicVariables.Column) = 0
+                    RePaints(PublicVariables.Row, PublicVariables.Column) = RepaintNone
                 End If
             Next Column
         Next Row
@@ -489,7 +489,7 @@ Public Class Grid
                 PublicVariables.Column = Column
                 hEarth = matrix(PublicVariables.Row, PublicVariables.Column)
                 If hEarth IsNot Nothing Then
-                    Dim location As New Point(PublicVariables.Column * 25, PublicVariables.Row * 25)
+                    Dim location As New Point(PublicVariables.Column * BlockSize, PublicVariables.Row * BlockSize)
                     matrix(PublicVariables.Row, PublicVariables.Column).Draw(graphics, location)
                 End If
             Next Column

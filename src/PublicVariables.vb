@@ -42,8 +42,8 @@ Module PublicVariables
     Public Const ArrowNone As Short = 0
     Public Const ArrowL As Short = 2
     Public Const ArrowR As Short = 3
-    Public Const ArrowU As Short = 4
-    Public Const ArrowD As Short = 5
+    Public Const ArrowD As Short = 4
+    Public Const ArrowU As Short = 5
     Public Const ArrowF As Short = 6 : Public Const ArrowEmpty As Short = 9
 
     Public Col_red As Color = Color.FromArgb(255, 0, 0)

@@ -46,7 +46,7 @@ Public Class UserClass 'Create, zap, select users
     End Function
 
     Public Function PassOK(ByVal User As String) As Boolean
-        If User = "Nobody" Then Return True
+        If User = Nobody Then Return True
         GetPass(User)
         If Passwd = "" Then Return Corrupt(User)
         If Not AskPass(User, M_Pass, T_Verify) Then Exit Function
@@ -64,7 +64,7 @@ Public Class UserClass 'Create, zap, select users
     End Function
 
     Private Function AskPass(ByVal User As String, ByVal Mess As String, ByVal Title As String) As Boolean
-        GetInput.Initialise(Caller, Mess, 12, 3, True, Title)
+        GetInput.Initialise(Caller, Mess, 12, Q_AlphaNum, True, Title)
         Launch_SubForm(Caller, GetInput)
         If Q_Answer = "" Then Return False
         Return True
@@ -72,11 +72,11 @@ Public Class UserClass 'Create, zap, select users
 
     Private Sub GetPass(ByVal User As String)
         Passwd = CRYPT(C_INIgetSK(User, "Dat", ""))
-        If User = "Admin" AndAlso Passwd = "" Then Passwd = "Admin"
+        If User = AdminUser AndAlso Passwd = "" Then Passwd = "Admin"
     End Sub
 
     Private Sub PutPass(ByVal User As String, ByVal Passwd As String)
-        If User = "Nobody" Then Exit Sub
+        If User = Nobody Then Exit Sub
         C_INIputSK(User, "Dat", CRYPT(Passwd))
     End Sub
 
@@ -105,7 +105,7 @@ Public Class UserClass 'Create, zap, select users
     End Sub
 
     Public Sub LastUserGet()
-        UserName = C_INIgetSK("Users", "Last", "Nobody")
+        UserName = C_INIgetSK("Users", "Last", Nobody)
     End Sub
 
     Public Sub LastUserPut()
@@ -123,13 +123,13 @@ Public Class UserClass 'Create, zap, select users
     End Sub
 
     Public Function UserNoneMsg(Optional ByVal Message As String = "") As Boolean
-        If UserName = "Nobody" Then MsgBox("User name is set to 'Nobody'." & vbCr _
+        If UserName = Nobody Then MsgBox("User name is set to 'Nobody'." & vbCr _
             & "No information will be saved." & vbCr & Message, MsgBoxStyle.Exclamation, MsgBoxTitle & " Warning")
-        Return (UserName = "Nobody")
+        Return (UserName = Nobody)
     End Function
 
     Public Function UserNone() As Boolean
-        Return (UserName = "Nobody")
+        Return (UserName = Nobody)
     End Function
 
     Public Sub UserInfoPut()
@@ -166,7 +166,7 @@ Public Class UserClass 'Create, zap, select users
 
     Public Function AdminModeOn() As Boolean
         If AdminMode Then Return True
-        AdminMode = PassOK("Admin")
+        AdminMode = PassOK(AdminUser)
         Return AdminMode
     End Function
 
