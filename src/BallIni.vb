@@ -5,43 +5,26 @@ Module BallINI
     ''' </summary>
     Public Sub Game_Save_Numbers(ByVal GameFinished As Boolean)
         Dim s As String = Common.UserName & ".Game"
-        Dim Content As String = "Score"
 
-        C_ShortINI.C_INIputSK(s, Content, Str(Common.Userscore))
-        Content = "Level"
-        C_ShortINI.C_INIputSK(s, Content, Str(Common.Level))
-        Content = "Target"
-        C_ShortINI.C_INIputSK(s, Content, Str(PublicVariables.Target))
-        Content = "Bonus"
-        C_ShortINI.C_INIputSK(s, Content, Str(PublicVariables.Bonus))
-        Content = "Done"
-        C_ShortINI.C_INIputSK(s, Content, GameFinished)
+        C_ShortINI.C_INIputSK(s, "Score", Str(Common.Userscore))
+        C_ShortINI.C_INIputSK(s, "Level", Str(Common.Level))
+        C_ShortINI.C_INIputSK(s, "Target", Str(PublicVariables.Target))
+        C_ShortINI.C_INIputSK(s, "Bonus", Str(PublicVariables.Bonus))
+        C_ShortINI.C_INIputSK(s, "Done", GameFinished)
     End Sub
     ''' <summary>
     ''' Returns True only when the saved game is unfinished and its score is above zero, so it is
     ''' worth resuming.
     ''' </summary>
     Public Function Game_Load_Numbers() As Boolean
-        Dim Headline, s, Content As String
+        Dim Headline As String = Common.UserName & ".Game"
 
-        Headline = Common.UserName & ".Game"
-        Content = "Target"
-        s = "0"
-        PublicVariables.Target = Val(C_ShortINI.C_INIgetSK(Headline, Content, s))
-        Content = "Bonus"
-        s = "0"
-        PublicVariables.Bonus = Val(C_ShortINI.C_INIgetSK(Headline, Content, s))
-        Content = "Score"
-        s = "0"
-        Common.Userscore = Val(C_ShortINI.C_INIgetSK(Headline, Content, s))
-        Content = "Level"
-        s = "0"
-        Common.Level = Val(C_ShortINI.C_INIgetSK(Headline, Content, s))
-        Content = "Done"
+        PublicVariables.Target = Val(C_ShortINI.C_INIgetSK(Headline, "Target", "0"))
+        PublicVariables.Bonus = Val(C_ShortINI.C_INIgetSK(Headline, "Bonus", "0"))
+        Common.Userscore = Val(C_ShortINI.C_INIgetSK(Headline, "Score", "0"))
+        Common.Level = Val(C_ShortINI.C_INIgetSK(Headline, "Level", "0"))
         ' A missing Done entry defaults to "True", so no saved game is offered.
-        s = "True"
-
-        If C_ShortINI.C_INIgetSK(Headline, Content, s) = "True" Then
+        If C_ShortINI.C_INIgetSK(Headline, "Done", "True") = "True" Then
             Return False
         End If
         Return Common.Userscore > 0

@@ -4,13 +4,13 @@ Module BallShared
     ''' </summary>
     Public Sub GetBlockInfo(ByVal point As Point)
         Dim BlockPoint As Point = PointTranslator.TranslateToTL(point)
-        Column = CShort(BlockPoint.X \ BlockSize)
-        Row = CShort(BlockPoint.Y \ BlockSize)
+        Column = BlockPoint.X \ BlockSize
+        Row = BlockPoint.Y \ BlockSize
     End Sub
     Public Sub GetBlockLocation(ByVal point As Point, ByRef BlockRow As Short, ByRef BlockCol As Short)
         Dim BlockPoint As Point = PointTranslator.TranslateToTL(point)
-        BlockCol = CShort(BlockPoint.X \ BlockSize)
-        BlockRow = CShort(BlockPoint.Y \ BlockSize)
+        BlockCol = BlockPoint.X \ BlockSize
+        BlockRow = BlockPoint.Y \ BlockSize
     End Sub
 
     Public Sub UndoOnOff()
@@ -50,7 +50,7 @@ Module BallShared
         ' The section must be set before the key call. This score sits apart from the ".Game"
         ' section.
         C_ShortINI.INI_Sect = Common.UserName
-        C_ShortINI.C_INIputK("Score", CStr(Common.Userscore))
+        C_ShortINI.C_INIputK("Score", Common.Userscore)
     End Sub
 
     Public Sub UserClassInfoGet()
@@ -59,8 +59,7 @@ Module BallShared
     End Sub
 
     Public Sub UserClassRemove()
-        Dim s As String = Common.UserName & ".Game"
-        C_ShortINI.C_INIputSK(s, "¬", "¬")
+        C_ShortINI.C_INIputSK(Common.UserName & ".Game", "¬", "¬")
     End Sub
 
     ''' <summary>

@@ -32,31 +32,20 @@ Module C_ShortINI
 
         ' Writing the time and reading it back proves the folder is writable; a mismatch ends the
         ' program.
-        Dim D As String = CStr(Now)
-        Dim section As String = "test"
-        Dim key As String = "test"
-        C_INIputSK(section, key, D)
+        Dim D As String = Now
+        C_INIputSK("test", "test", D)
 
         'verify its write
-        key = "test"
-        section = "test"
-        Dim data As String = ""
-        If C_INIgetSK(section, key, data) <> D Then
+        If C_INIgetSK("test", "test", "") <> D Then
             C_Abort("Cannot write to " & INI_File)
         End If
 
-        section = "Main"
-        key = "INI vsn"
-        Dim default1 As String = 0
         ' The default 0 treats a missing version as incompatible, so a new file is deleted, test
         ' entry included, then marked version 1.
-        Dim D1 As String = C_INIgetSK(section, key, default1)
-        If D1 <> INIVersion Then
+        If C_INIgetSK("Main", "INI vsn", "0") <> INIVersion Then
             Call C_File_Delete(INI_File)  '.ini is not compatible
             'write new ini vsn
-            section = "Main"
-            key = "INI vsn"
-            Call C_INIputSK(section, key, INIVersion)
+            Call C_INIputSK("Main", "INI vsn", INIVersion)
         End If
 
     End Sub
@@ -72,8 +61,7 @@ Module C_ShortINI
         FormAd.SetDesktopLocation(CInt(Parts(0)), CInt(Parts(1)))
     End Sub
     Public Sub C_INIputFormPosn(ByRef FormAd As Form, ByRef FormID As String)
-        Dim dat As Int16
-        dat = PutINI("Form Position", FormID, FormAd.Location.X & " " & FormAd.Location.Y, MyLocINI)
+        PutINI("Form Position", FormID, FormAd.Location.X & " " & FormAd.Location.Y, MyLocINI)
     End Sub
 
     ''' <summary>
@@ -159,15 +147,11 @@ Module C_ShortINI
     End Sub
 
     Public Function C_INIgetK(ByRef Key As String, ByRef DefaultValue As String) As String
-        Dim RTN As String
-        RTN = C_INIgetFSK(INI_File, INI_Sect, Key, DefaultValue)
-        Return (RTN)
+        Return C_INIgetFSK(INI_File, INI_Sect, Key, DefaultValue)
     End Function
     Public Function C_INIgetSK(ByRef Sect As String, ByRef Key As String, ByRef DefaultValue As String) As String
         ' Return 'key' from INI's 'section' (=DefaultValue if not found). 
-        Dim RTN As String
-        RTN = C_INIgetFSK(INI_File, Sect, Key, DefaultValue)
-        Return (RTN)
+        Return C_INIgetFSK(INI_File, Sect, Key, DefaultValue)
     End Function
     Public Function C_INIgetFSK(ByRef INIfile As String, ByRef Sect As String, ByRef Key As String, _
             ByRef DefaultValue As String) As String

@@ -66,7 +66,7 @@ Module Common
         Dim ItsInt As Integer
         ' Int rounds toward minus infinity, so the result takes Denom's sign, unlike Mod:
         ' C_remainder(-7,3) is 2 where -7 Mod 3 is -2.
-        ItsInt = Int(CDbl(Num) / CDbl(Denom))
+        ItsInt = Int(Num / Denom)
         Return (Num - ItsInt * Denom)
     End Function
 
@@ -74,7 +74,7 @@ Module Common
         'returns integer from First, thru Last
         Randomize()
         ' Rnd is below 1, so First=1, Last=6 gives Int(6*Rnd)+1, a value from 1 to 6.
-        Return (CShort(Int((Last - First + 1) * Rnd()) + First)) 'any whole number between First and Last
+        Return Int((Last - First + 1) * Rnd()) + First 'any whole number between First and Last
     End Function
 
     Public Sub C_Create_Folder(ByVal NewFolder As String)

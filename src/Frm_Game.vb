@@ -99,7 +99,6 @@ Public Class Frm_Game
     End Sub
 
     Private Sub Game_CreateNewBoard()
-        Dim GridFilled As Boolean
         SaveCount = 0
         ' Level is raised here, so Game_New sets it to 0 to start at level 1.
         Level += 1
@@ -116,7 +115,7 @@ Public Class Frm_Game
         matrix.CreateBlockStrip(0, 3, 3, 10)
 
         AddFixedBlocks()
-        GridFilled = matrix.LaunchableBlocks()
+        matrix.LaunchableBlocks()
 
         ' Level 1 is not saved here. Game_New has just set up the scores.
         If Level > 1 Then
@@ -259,11 +258,9 @@ Public Class Frm_Game
     End Sub
 
     Private Sub BlockClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim P As Point
         ' Clicks are ignored while moves are still running.
         If Timer_Moves.Enabled Then Exit Sub
-        P = New Point(e.X, e.Y)
-        GetBlockInfo(P)
+        GetBlockInfo(e.Location)
         If MatrixArrows(Row, Column) = ArrowNone Then Exit Sub
         If Not matrix.LaunchBlock(Row, Column) Then Exit Sub
         ' Undo is stored and enabled once LaunchBlock succeeds, even when LaunchOK then refuses
@@ -373,7 +370,6 @@ Public Class Frm_Game
     ''' leaves the tick early.
     ''' </summary>
     Private Sub TimerMoves(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Moves.Tick
-        Dim AnyBlockZapped As Boolean
         GameStarted = True
 
         matrix.StopLaunches()   'if any 0 dies then restart
@@ -383,8 +379,7 @@ Public Class Frm_Game
             Exit Sub
         End If
 
-        AnyBlockZapped = matrix.BlocksToZap()
-        If AnyBlockZapped Then
+        If matrix.BlocksToZap() Then
             ' do disappear of blocks
             PaintUpdate()
             SaveCount += 1

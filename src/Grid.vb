@@ -129,8 +129,7 @@ Public Class Grid
 
 
     Public Sub CreateBlock(ByVal RowN, ByVal ColN)
-        Dim TempArray As Color() = New Color() {RandomColor()}
-        matrix(RowN, ColN) = New Block(TempArray)
+        matrix(RowN, ColN) = New Block(New Color() {RandomColor()})
         RePaints(RowN, ColN) = RepaintNew
     End Sub
     Private Function RandomColor() As Color
@@ -138,19 +137,15 @@ Public Class Grid
     End Function
 
     Public Sub CreateFixBlockSkillColor(ByVal RowN As Short, ByVal ColN As Short, ByVal Color As Color)
-        Dim TempArray As System.Drawing.Color() = New System.Drawing.Color() {Color}
-        matrix(RowN, ColN) = New Block(TempArray)
+        matrix(RowN, ColN) = New Block(New Color() {Color})
     End Sub
 
     Public Sub CreateFixBlockFixColor(ByVal RowN As Short, ByVal ColN As Short, ByVal ColorNo As Short)
-        Dim ColorX As Color = Colors(ColorNo)
-        Dim TempArray As Color() = New Color() {ColorX}
-        matrix(RowN, ColN) = New Block(TempArray)
+        matrix(RowN, ColN) = New Block(New Color() {Colors(ColorNo)})
     End Sub
 
     Public Sub CreateSetBlock(ByVal RowN As Short, ByVal ColN As Short, ByVal arrow As Short, ByVal Ncolor As Color) 'used in levelstart
-        Dim TempArray As Color() = New Color() {Ncolor}
-        matrix(RowN, ColN) = New Block(TempArray)
+        matrix(RowN, ColN) = New Block(New Color() {Ncolor})
         MatrixArrows(RowN, ColN) = arrow
     End Sub
 
@@ -448,29 +443,26 @@ Public Class Grid
     ''' and Column at 15, 15.
     ''' </summary>
     Public Sub DrawUpdate(ByVal graphics As Graphics, ByVal backColor As Color)
-        Dim hEarth As Block
         For Row As Short = 0 To 15
-            For Column As Integer = 0 To 15
+            For Column As Short = 0 To 15
                 PublicVariables.Row = Row
-                PublicVariables.Column = CShort(Column)
-                If RePaints(PublicVariables.Row, PublicVariables.Column) Then
-                    If RePaints(PublicVariables.Row, PublicVariables.Column) = RepaintZap Then
-                        hEarth = matrix(PublicVariables.Row, PublicVariables.Column)
-                        If hEarth IsNot Nothing Then
-                            Dim location As New Point(PublicVariables.Column * BlockSize, PublicVariables.Row * BlockSize)
-                            Common.Debug("DrawUpdate zap", Str(PublicVariables.Row) & Str(PublicVariables.Column))
-                            MatrixArrows(PublicVariables.Row, PublicVariables.Column) = ArrowNone
-                            matrix(PublicVariables.Row, PublicVariables.Column).DrawZap(graphics, location)
-                            matrix(PublicVariables.Row, PublicVariables.Column) = Nothing
+                PublicVariables.Column = Column
+                If RePaints(Row, Column) Then
+                    If RePaints(Row, Column) = RepaintZap Then
+                        If matrix(Row, Column) IsNot Nothing Then
+                            Dim location As New Point(Column * BlockSize, Row * BlockSize)
+                            Common.Debug("DrawUpdate zap", Str(Row) & Str(Column))
+                            MatrixArrows(Row, Column) = ArrowNone
+                            matrix(Row, Column).DrawZap(graphics, location)
+                            matrix(Row, Column) = Nothing
                         End If
                     Else
-                        hEarth = matrix(PublicVariables.Row, PublicVariables.Column)
-                        If hEarth IsNot Nothing Then
-                            Dim location As New Point(PublicVariables.Column * BlockSize, PublicVariables.Row * BlockSize)
-                            matrix(PublicVariables.Row, PublicVariables.Column).Draw(graphics, location)
+                        If matrix(Row, Column) IsNot Nothing Then
+                            Dim location As New Point(Column * BlockSize, Row * BlockSize)
+                            matrix(Row, Column).Draw(graphics, location)
                         End If
                     End If
-                    RePaints(PublicVariables.Row, PublicVariables.Column) = RepaintNone
+                    RePaints(Row, Column) = RepaintNone
                 End If
             Next Column
         Next Row
@@ -482,15 +474,13 @@ Public Class Grid
     Public Sub Draw(ByVal graphics As Graphics, ByVal backColor As Color)
 
         graphics.Clear(backColor)
-        Dim hEarth As Block
         For Row As Short = 0 To 15
             For Column As Short = 0 To 15
                 PublicVariables.Row = Row
                 PublicVariables.Column = Column
-                hEarth = matrix(PublicVariables.Row, PublicVariables.Column)
-                If hEarth IsNot Nothing Then
-                    Dim location As New Point(PublicVariables.Column * BlockSize, PublicVariables.Row * BlockSize)
-                    matrix(PublicVariables.Row, PublicVariables.Column).Draw(graphics, location)
+                If matrix(Row, Column) IsNot Nothing Then
+                    Dim location As New Point(Column * BlockSize, Row * BlockSize)
+                    matrix(Row, Column).Draw(graphics, location)
                 End If
             Next Column
         Next Row
@@ -548,7 +538,7 @@ Public Class Grid
         Return ""
     End Function
     Public Function XlateCode2Color(ByVal ColorCode As String) As Color
-        Return Colors(CInt(Val(ColorCode)))
+        Return Colors(Val(ColorCode))
     End Function
 
     ''' <summary>
