@@ -311,16 +311,16 @@ Public Class Frm_Game
     Public Sub Game_Load()
         Dim N1, V, N2 As Short
         Dim C As Color
-        Dim Temp()
+        Dim Cells()
         matrix.KillAll()
 
         GameFinished = Not Game_Load_Numbers()
         For N1 = 0 To 15
-            Temp = Split(Game_Store_Get(N2S(N1), ""), ":")
+            Cells = Split(Game_Store_Get(N2S(N1), ""), ":")
             For N2 = 0 To 15
-                V = Val(Mid(Temp(N2), 1, 1))
+                V = Val(Mid(Cells(N2), 1, 1))
                 If V <> ArrowEmpty Then
-                    C = matrix.XlateCode2Color(Mid(Temp(N2), 2, 1))
+                    C = matrix.XlateCode2Color(Mid(Cells(N2), 2, 1))
                     matrix.CreateSetBlock(N1, N2, V, C)
                 End If
             Next N2
@@ -429,7 +429,7 @@ Public Class Frm_Game
         ShowRanking()
     End Sub
 
-    Public Sub UncalledScoreUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_UpScore.Tick
+    Public Sub TimerUpScore(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_UpScore.Tick
         Lab_UpScore.Visible = False
         ' This is a one-shot timer. The designer sets its Interval to 3000 ms.
         Timer_UpScore.Enabled = False

@@ -30,7 +30,7 @@ Public Class Frm_Help
         While LCase(Record) <> LCase(Common.InfoID)
             Record = GetRec(RecArray, RecNo)
         End While
-        Dim Ttle As String = GetRec(RecArray, RecNo)
+        Dim Title As String = GetRec(RecArray, RecNo)
         Record = GetRec(RecArray, RecNo)
         Do 'Get lines of text until "[" -> end of Selected record
             If Mid(Record, 1, 1) = "#" Then
@@ -54,7 +54,7 @@ Public Class Frm_Help
             If Len(Record) > 0 Then ListBox.Items.Add(Record)
             Record = GetRec(RecArray, RecNo)
         Loop While Mid(Record, 1, 1) <> "["
-        Return Ttle
+        Return Title
     End Function
 
 

@@ -1,6 +1,6 @@
 Public Class Frm_TrophyRoom
 
-    Private Sub Options_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_TrophyRoom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Player, Level, [when], Filler As String
         LocateSubForm(Frm_Game, Me)
         Filler = "     Score "

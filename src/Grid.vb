@@ -96,13 +96,13 @@ Public Class Grid
     ''' </summary>
     Public Sub CreateBlockStrip(ByVal RowStart As Integer, ByVal Rows As Integer, ByVal ColStart As Integer, ByVal Cols As Integer)
 
-        Dim hEarthRow As Short, hEarthColumn As Short   'Start scanning at this point
-        For hEarthRow = RowStart To RowStart + Rows - 1
-            For hEarthColumn = ColStart To ColStart + Cols - 1
-                CreateBlock(hEarthRow, hEarthColumn)
-                MatrixArrows(hEarthRow, hEarthColumn) = ArrowNone
-            Next hEarthColumn
-        Next hEarthRow
+        Dim Row As Short, Column As Short   'Start scanning at this point
+        For Row = RowStart To RowStart + Rows - 1
+            For Column = ColStart To ColStart + Cols - 1
+                CreateBlock(Row, Column)
+                MatrixArrows(Row, Column) = ArrowNone
+            Next Column
+        Next Row
     End Sub
 
     ''' <summary>
@@ -190,9 +190,9 @@ Public Class Grid
                 Launch2(Row - 2, Column, Row - 1, Column)
                 If MeMove Then CreateBlock(Row - 2, Column)
             Case Else
-                meMOve = False
+                MeMove = False
         End Select
-        Return meMove
+        Return MeMove
     End Function
 
     ''' <summary>
@@ -355,31 +355,31 @@ Public Class Grid
     ''' while anything moved.
     ''' </summary>
     Public Function MovesPending()
-        Dim TempRePaints(15, 15) As Short, TempR As Short
+        Dim TempArrows(15, 15) As Short, Arrow As Short
         Dim TempMatrix(15, 15) As Block, Hit As Boolean
         Dim SomeMoreGoingOn As Boolean
-        Dim hEarthRow As Short, hEarthColumn As Short   'Start scanning at this point
+        Dim Row As Short, Column As Short   'Start scanning at this point
         Dim NewRow As Short, NewColumn As Short
         SomeMoreGoingOn = False
-        For hEarthRow = 3 To 12
-            For hEarthColumn = 3 To 12
-                TempR = MatrixArrows(hEarthRow, hEarthColumn)
-                Select Case TempR
+        For Row = 3 To 12
+            For Column = 3 To 12
+                Arrow = MatrixArrows(Row, Column)
+                Select Case Arrow
                     Case ArrowR     'RIGHT
-                        NewRow = hEarthRow
-                        NewColumn = hEarthColumn + 1
+                        NewRow = Row
+                        NewColumn = Column + 1
                         Hit = True
                     Case ArrowL     'LEFT
-                        NewRow = hEarthRow
-                        NewColumn = hEarthColumn - 1
+                        NewRow = Row
+                        NewColumn = Column - 1
                         Hit = True
                     Case ArrowU     'UP
-                        NewRow = hEarthRow - 1
-                        NewColumn = hEarthColumn
+                        NewRow = Row - 1
+                        NewColumn = Column
                         Hit = True
                     Case ArrowD     'DOWN
-                        NewRow = hEarthRow + 1
-                        NewColumn = hEarthColumn
+                        NewRow = Row + 1
+                        NewColumn = Column
                         Hit = True
                     Case Else
                         Hit = False
@@ -388,25 +388,25 @@ Public Class Grid
                 ' either empty or an edge launch cell.
                 If Hit AndAlso TempMatrix(NewRow, NewColumn) Is Nothing And (matrix(NewRow, NewColumn) Is Nothing Or LaunchBlock(NewRow, NewColumn)) Then
                     Hit = False
-                    TempMatrix(NewRow, NewColumn) = matrix(hEarthRow, hEarthColumn)
+                    TempMatrix(NewRow, NewColumn) = matrix(Row, Column)
                     ' The old cell is only emptied when DrawUpdate handles code 1. DrawUpdate must
                     ' run before the next call, or the block sits in both cells.
-                    RePaints(hEarthRow, hEarthColumn) = RepaintZap
-                    TempRePaints(NewRow, NewColumn) = TempR
+                    RePaints(Row, Column) = RepaintZap
+                    TempArrows(NewRow, NewColumn) = Arrow
                     RePaints(NewRow, NewColumn) = RepaintNew
                     SomeMoreGoingOn = True
-                    Common.Debug("MovesPending", "Old" & Str(hEarthRow) & Str(hEarthColumn) & " new" & Str(NewRow) & Str(NewColumn))
+                    Common.Debug("MovesPending", "Old" & Str(Row) & Str(Column) & " new" & Str(NewRow) & Str(NewColumn))
                 End If
-            Next hEarthColumn
-        Next hEarthRow
+            Next Column
+        Next Row
 
         If SomeMoreGoingOn Then
             ' Rows and columns 2 to 13, because a block can end on a launch cell.
             For NewRow = 2 To 13
                 For NewColumn = 2 To 13
-                    TempR = TempRePaints(NewRow, NewColumn)
-                    If TempR Then
-                        MatrixArrows(NewRow, NewColumn) = TempR
+                    Arrow = TempArrows(NewRow, NewColumn)
+                    If Arrow Then
+                        MatrixArrows(NewRow, NewColumn) = Arrow
                         matrix(NewRow, NewColumn) = TempMatrix(NewRow, NewColumn)
                         Sound("move")
                     End If
@@ -491,13 +491,13 @@ Public Class Grid
     ''' True when all four are occupied.
     ''' </summary>
     Public Function NoMoreMoves()
-        Dim hRow As Short, hColumn As Short   'Start scanning at this point
+        Dim Row As Short, Column As Short   'Start scanning at this point
 
-        For hRow = 3 To 12 Step 9
-            For hColumn = 3 To 12 Step 9
-                If matrix(hRow, hColumn) Is Nothing Then Return False
-            Next hColumn
-        Next hRow
+        For Row = 3 To 12 Step 9
+            For Column = 3 To 12 Step 9
+                If matrix(Row, Column) Is Nothing Then Return False
+            Next Column
+        Next Row
         Return True
     End Function
 
